@@ -1,26 +1,17 @@
 Public Class Form2Tests
-    Private Shared Sub RunUntil(done As Func(Of Boolean))
-        Dim limit = Date.Now.AddSeconds(10)
-        While Not done() AndAlso Date.Now < limit
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        End While
-    End Sub
-
-    Private Shared Function ShowForm2() As Form2
-        Dim grab As New Form2()
-        grab.Show()
-        Return grab
-    End Function
-
     <Fact>
     Public Sub GrabsTheScreenIntoThePictureThenShowsForm1()
         Dim marker As New Form With {.BackColor = Color.Red, .FormBorderStyle = FormBorderStyle.None,
             .StartPosition = FormStartPosition.Manual, .Bounds = New Rectangle(300, 200, 100, 100)}
         marker.Show()
         marker.Refresh()
-        Dim grab = ShowForm2()
-        RunUntil(Function() Application.OpenForms("Form1") IsNot Nothing)
+        Dim grab As New Form2()
+        grab.Show()
+        Dim limit = Date.Now.AddSeconds(10)
+        While Application.OpenForms("Form1") Is Nothing AndAlso Date.Now < limit
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
 
         Dim screen = System.Windows.Forms.Screen.PrimaryScreen.Bounds
         Dim picture = CType(CType(grab.Controls("PictureBox1"), PictureBox).Image, Bitmap)
@@ -35,7 +26,8 @@ Public Class Form2Tests
     <InlineData("OnClick")>
     <InlineData("OnDoubleClick")>
     Public Sub ClickingThePictureEndsTheProgram(raise As String)
-        Dim grab = ShowForm2()
+        Dim grab As New Form2()
+        grab.Show()
         Dim onEvent = GetType(Control).GetMethod(raise, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         onEvent.Invoke(grab.Controls("PictureBox1"), {EventArgs.Empty})
         Assert.Equal(0, Application.OpenForms.Count)
