@@ -59,6 +59,7 @@ Public Class Form2
             Me.Left = 0
             Me.Width = Screen.PrimaryScreen.Bounds.Width + 12
             Me.Height = Screen.PrimaryScreen.Bounds.Height + 12
+            PictureBox1.Visible = True
             Me.Show()
         ElseIf n = 5 Then
 

@@ -14,7 +14,9 @@ Public Class Form2Tests
         End While
 
         Dim screen = System.Windows.Forms.Screen.PrimaryScreen.Bounds
-        Dim picture = CType(CType(grab.Controls("PictureBox1"), PictureBox).Image, Bitmap)
+        Dim box = CType(grab.Controls("PictureBox1"), PictureBox)
+        Assert.True(box.Visible)
+        Dim picture = CType(box.Image, Bitmap)
         Assert.Equal(screen.Size, picture.Size)
         Assert.Equal(Color.Red.ToArgb(), picture.GetPixel(350, 250).ToArgb())
         Assert.Equal(New Size(screen.Width + 12, screen.Height + 12), grab.Size)
